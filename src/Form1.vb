@@ -305,19 +305,19 @@ Public Class Form1
         End If
         If WebBrowser2.DocumentTitle = "GTA Backup Downloader Web" Then
             MsgBox("Datei " & TextBox2.Text & " wurde nicht gefunden!", MsgBoxStyle.Information)
-            WebBrowser1.Navigate("http://files.example/file/")
+            WebBrowser2.Navigate("http://files.example/file/")
         End If
         If WebBrowser3.DocumentTitle = "GTA Backup Downloader Web" Then
             MsgBox("Datei " & TextBox3.Text & " wurde nicht gefunden!", MsgBoxStyle.Information)
-            WebBrowser1.Navigate("http://files.example/file/")
+            WebBrowser3.Navigate("http://files.example/file/")
         End If
         If WebBrowser4.DocumentTitle = "GTA Backup Downloader Web" Then
             MsgBox("Datei " & TextBox4.Text & " wurde nicht gefunden!", MsgBoxStyle.Information)
-            WebBrowser1.Navigate("http://files.example/file/")
+            WebBrowser4.Navigate("http://files.example/file/")
         End If
         If WebBrowser5.DocumentTitle = "GTA Backup Downloader Web" Then
             MsgBox("Datei " & TextBox5.Text & " wurde nicht gefunden!", MsgBoxStyle.Information)
-            WebBrowser1.Navigate("http://files.example/file/")
+            WebBrowser5.Navigate("http://files.example/file/")
         End If
     End Sub
 
