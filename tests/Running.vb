@@ -55,6 +55,10 @@ Public Class Running
         Form.BeginInvoke(New Action(AddressOf button.PerformClick))
     End Sub
 
+    Public Sub Type(field As TextBox, text As String)
+        Form.Invoke(Sub() field.Text = text)
+    End Sub
+
     ' Mono's LinkLabel does nothing on PerformClick; a click on the link raises LinkClicked.
     Public Sub Click(link As LinkLabel)
         Dim clicked = GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
