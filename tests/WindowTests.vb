@@ -7,6 +7,7 @@ Public Class WindowTests
     Public Sub ExtrasPanelOpensAndCloses()
         Using app As New Running(online:=False)
             Dim f = app.Form
+            Assert.True(app.Ui(Function() f.ClientRectangle.Contains(f.Button1.Bounds) AndAlso f.ClientRectangle.Contains(f.Button11.Bounds)))
             app.Click(f.Button1)
             Assert.True(Running.WaitFor(Function() app.Ui(Function() f.Size = New Drawing.Size(363, 110) AndAlso f.Button9.Visible AndAlso Not f.Button1.Visible)))
             app.Click(f.Button9)
