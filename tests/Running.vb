@@ -66,7 +66,7 @@ Public Class Running
     End Sub
 
     ' "?" hides the main window and opens the auto-update setting.
-    Public Function OpenSetting() As GTA_Backup_Downloader.updateconfig
+    Public Function OpenSetting() As updateconfig
         Click(Form.LinkLabel1)
         Return WaitFor(Function() Ui(Function() If(Form.Visible, Nothing, Application.OpenForms.OfType(Of updateconfig).FirstOrDefault(Function(f) f.Visible))))
     End Function
@@ -103,7 +103,7 @@ Public Class Running
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If program.IsAlive Then Form.Invoke(Sub() Application.Exit())
+        If Not Form.IsDisposed Then Form.Invoke(Sub() Application.Exit())
         program.Join(10000)
         If hosts IsNot Nothing Then hosts.Kill()
     End Sub

@@ -42,13 +42,15 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub TrayRestoresMinimizedWindow()
+    Public Sub TrayRestoresMinimizedWindowAndQuits()
         Using app As New Running(online:=False)
             Dim f = app.Form
             f.Invoke(Sub() f.WindowState = FormWindowState.Minimized)
             Assert.True(Running.WaitFor(Function() app.Ui(Function() Not f.Visible AndAlso f.NotifyIcon1.Visible)))
             f.Invoke(New Action(AddressOf f.ÖffnenToolStripMenuItem.PerformClick))
             Assert.True(Running.WaitFor(Function() app.Ui(Function() f.Visible AndAlso f.WindowState = FormWindowState.Normal AndAlso Not f.NotifyIcon1.Visible)))
+            f.BeginInvoke(New Action(AddressOf f.BeendenToolStripMenuItem.PerformClick))
+            Assert.True(Running.WaitFor(Function() f.IsDisposed))
         End Using
     End Sub
 End Class
