@@ -16,12 +16,6 @@ Public Class Engine
         Return True
     End Function
 
-    Public ReadOnly Property Initialized As Boolean
-        Get
-            Return True
-        End Get
-    End Property
-
     Public ReadOnly Property Navigation As INavigation
         Get
             Return New Dispatch(Me, GetType(INavigation)).GetTransparentProxy()
