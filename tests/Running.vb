@@ -73,7 +73,7 @@ Public Class Running
 
     ' Waits for the program's message box, gives its text and answers it.
     Public Function Answer(Optional reply As DialogResult = DialogResult.OK) As String
-        Dim box = WaitFor(Function() Ui(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible)))
+        Dim box = WaitFor(AddressOf OpenBox)
         Dim text = CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
         box.Invoke(Sub() box.DialogResult = reply)
         WaitFor(Function() Ui(Function() Not box.Visible))
@@ -85,10 +85,15 @@ Public Class Running
         Dim found As New List(Of String)
         Dim until = Date.Now.AddMilliseconds(milliseconds)
         While Date.Now < until
-            If Ui(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible)) Then found.Add(Answer())
+            If OpenBox() IsNot Nothing Then found.Add(Answer())
             Threading.Thread.Sleep(100)
         End While
         Return found
+    End Function
+
+    ' The message box that the program shows (Mono's MessageBoxForm), if one is open.
+    Private Function OpenBox() As Form
+        Return Ui(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible))
     End Function
 
     Public Shared Function WaitFor(Of T)(value As Func(Of T)) As T
