@@ -229,30 +229,34 @@ Public Class Form1
     Private Sub U_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles U.Click
         ' The same update check as autoupdate, but started by hand. Here both branches fetch from
         ' the same address.
-        If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.CurrentDirectory & "\update.txt") Then
-            IO.File.Delete(My.Computer.FileSystem.CurrentDirectory & "\update.txt")
-            My.Computer.Network.DownloadFile("http://updates.example/updater/update.txt", My.Computer.FileSystem.CurrentDirectory & "\update.txt")
-            Dim download2 As String = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.CurrentDirectory & "\update.txt")
-            If download2 > Label1.Text Then
-                If MsgBox("Es wurde eine neue Verison gefunden. Wollen Sie zu der Update-Seite ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    Process.Start("http://updates.example/gtabu/")
-                    Application.Exit()
+        Try
+            If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.CurrentDirectory & "\update.txt") Then
+                IO.File.Delete(My.Computer.FileSystem.CurrentDirectory & "\update.txt")
+                My.Computer.Network.DownloadFile("http://updates.example/updater/update.txt", My.Computer.FileSystem.CurrentDirectory & "\update.txt")
+                Dim download2 As String = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.CurrentDirectory & "\update.txt")
+                If download2 > Label1.Text Then
+                    If MsgBox("Es wurde eine neue Verison gefunden. Wollen Sie zu der Update-Seite ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                        Process.Start("http://updates.example/gtabu/")
+                        Application.Exit()
+                    End If
+                Else
+                    MsgBox("Es wurde keine neue Version gefunden.")
                 End If
             Else
-                MsgBox("Es wurde keine neue Version gefunden.")
-            End If
-        Else
-            My.Computer.Network.DownloadFile("http://updates.example/updater/update.txt", My.Computer.FileSystem.CurrentDirectory & "\update.txt")
-            Dim download As String = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.CurrentDirectory & "\update.txt")
-            If download > Label1.Text Then
-                If MsgBox("Es wurde eine neue Verison gefunden. Wollen Sie zu der Update-Seite", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    Process.Start("http://updates.example/gtabu/")
-                    Application.Exit()
+                My.Computer.Network.DownloadFile("http://updates.example/updater/update.txt", My.Computer.FileSystem.CurrentDirectory & "\update.txt")
+                Dim download As String = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.CurrentDirectory & "\update.txt")
+                If download > Label1.Text Then
+                    If MsgBox("Es wurde eine neue Verison gefunden. Wollen Sie zu der Update-Seite", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                        Process.Start("http://updates.example/gtabu/")
+                        Application.Exit()
+                    End If
+                Else
+                    MsgBox("Es wurde keine neue Version gefunden.")
                 End If
-            Else
-                MsgBox("Es wurde keine neue Version gefunden.")
             End If
-        End If
+        Catch ex As Net.WebException
+            MsgBox("Es konnte nicht nach Updates gesucht werden.")
+        End Try
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -331,7 +335,11 @@ Public Class Form1
         Timer3.Stop()
     End Sub
     Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
-        autoupdate()
+        Try
+            autoupdate()
+        Catch ex As Net.WebException
+            MsgBox("Es konnte nicht nach Updates gesucht werden.")
+        End Try
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked

@@ -91,6 +91,12 @@ Public Class HostTests
             app.Click(app.Form.U)
             Assert.Equal("Es wurde keine neue Version gefunden.", app.Answer())
             Assert.Equal("Version 2012 RC6", File.ReadAllText(Running.UpdateFile))
+            ' With the update host gone, the check reports that it failed and the program goes on.
+            app.Hosts.Kill()
+            app.Hosts.WaitForExit()
+            app.Click(app.Form.U)
+            Assert.Equal("Es konnte nicht nach Updates gesucht werden.", app.Answer())
+            Assert.True(app.Ui(Function() app.Form.U.Enabled))
         End Using
     End Sub
 
@@ -99,6 +105,11 @@ Public Class HostTests
         Using app As New Running()
             app.Click(app.OpenSetting().Button1)
             app.Answer()
+        End Using
+        ' Without the update host the check reports that it failed, and the program goes on.
+        Using app As New Running(online:=False, ready:=False)
+            Assert.Equal("Es konnte nicht nach Updates gesucht werden.", app.Answer())
+            Assert.Equal("Server offline! Infos unter: www.updates.example", Running.WaitFor(Function() app.Ui(Function() If(app.Form.Label3.Text.StartsWith("Server"), app.Form.Label3.Text, Nothing))))
         End Using
         File.Delete(Running.UpdateFile)
         Using app As New Running(version:="Version 2012 RC7", ready:=False)

@@ -14,7 +14,7 @@ Public Class Running
     Public ReadOnly Form As Form1
     Private ReadOnly program As Threading.Thread
     Private Shared failure As Exception
-    Private ReadOnly hosts As Process
+    Public ReadOnly Hosts As Process
 
     ' A run starts afresh: no saved setting, no update.txt and no downloads from an earlier run.
     Shared Sub New()
@@ -110,7 +110,7 @@ Public Class Running
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not Form.IsDisposed Then Form.Invoke(Sub() Application.Exit())
         program.Join(10000)
-        If hosts IsNot Nothing Then hosts.Kill()
+        If hosts IsNot Nothing AndAlso Not hosts.HasExited Then hosts.Kill()
     End Sub
 
     Private Shared Function Folder(name As String) As String
