@@ -84,11 +84,11 @@ Public Class Form1
         If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.CurrentDirectory & "\update.txt") Then
             IO.File.Delete(My.Computer.FileSystem.CurrentDirectory & "\update.txt")
             My.Computer.Network.DownloadFile("http://updates.example/updater/update.txt", My.Computer.FileSystem.CurrentDirectory & "\update.txt")
-            Dim download2 As String = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.CurrentDirectory & "\update.txt")
+            Dim download2 As String = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.CurrentDirectory & "\update.txt").Trim()
             ' The version check is a plain string comparison against Label1's text ("Version 2012
-            ' RC6"), so the downloaded file must use the same wording. Characters are compared one
-            ' by one, not as numbers: "Version 2012 RC7" ranks above "RC6", but so does the same
-            ' text followed by a line break.
+            ' RC6"), so the downloaded file must use the same wording; a line break after it is
+            ' trimmed. Characters are compared one by one, not as numbers: "Version 2012 RC7" ranks
+            ' above "RC6", but "RC10" ranks below it.
             If download2 > Label1.Text Then
                 If MsgBox("Es wurde eine neue Verison gefunden. Wollen Sie zu der Update-Seite ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     Process.Start("http://updates.example/gtabu/")
@@ -103,7 +103,7 @@ Public Class Form1
             ' When no update.txt exists yet, the version text is fetched from a different host
             ' than in the branch above.
             My.Computer.Network.DownloadFile("http://mirror.example/filemanager/info/update.txt", My.Computer.FileSystem.CurrentDirectory & "\update.txt")
-            Dim download As String = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.CurrentDirectory & "\update.txt")
+            Dim download As String = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.CurrentDirectory & "\update.txt").Trim()
             If download > Label1.Text Then
                 If MsgBox("Es wurde eine neue Verison gefunden. Wollen Sie zu der Update-Seite ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     Process.Start("http://updates.example/gtabu/")
@@ -233,7 +233,7 @@ Public Class Form1
             If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.CurrentDirectory & "\update.txt") Then
                 IO.File.Delete(My.Computer.FileSystem.CurrentDirectory & "\update.txt")
                 My.Computer.Network.DownloadFile("http://updates.example/updater/update.txt", My.Computer.FileSystem.CurrentDirectory & "\update.txt")
-                Dim download2 As String = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.CurrentDirectory & "\update.txt")
+                Dim download2 As String = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.CurrentDirectory & "\update.txt").Trim()
                 If download2 > Label1.Text Then
                     If MsgBox("Es wurde eine neue Verison gefunden. Wollen Sie zu der Update-Seite ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         Process.Start("http://updates.example/gtabu/")
@@ -244,7 +244,7 @@ Public Class Form1
                 End If
             Else
                 My.Computer.Network.DownloadFile("http://updates.example/updater/update.txt", My.Computer.FileSystem.CurrentDirectory & "\update.txt")
-                Dim download As String = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.CurrentDirectory & "\update.txt")
+                Dim download As String = My.Computer.FileSystem.ReadAllText(My.Computer.FileSystem.CurrentDirectory & "\update.txt").Trim()
                 If download > Label1.Text Then
                     If MsgBox("Es wurde eine neue Verison gefunden. Wollen Sie zu der Update-Seite", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         Process.Start("http://updates.example/gtabu/")
