@@ -109,7 +109,7 @@ Public Class HostTests
         ' Without the update host the check reports that it failed, and the program goes on.
         Using app As New Running(online:=False, ready:=False)
             Assert.Equal("Es konnte nicht nach Updates gesucht werden.", app.Answer())
-            Assert.Equal("Server offline! Infos unter: www.updates.example", Running.WaitFor(Function() app.Ui(Function() If(app.Form.Label3.Text.StartsWith("Server"), app.Form.Label3.Text, Nothing))))
+            Assert.True(Running.WaitFor(Function() app.Ui(Function() app.Form.Label3.Text = "Server offline! Infos unter: www.updates.example")))
         End Using
         File.Delete(Running.UpdateFile)
         Using app As New Running(version:="Version 2012 RC7", ready:=False)
