@@ -192,11 +192,10 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
-        ' Sender is this form, so minimizing it hides the window and leaves only the tray icon.
-        ' Mono raises Resize again when the minimized window is shown to be restored; while the
-        ' icon is in the tray, that one is left alone.
-        Dim Form As Form = sender
-        If Form.WindowState = FormWindowState.Minimized And Not NotifyIcon1.Visible Then
+        ' Minimizing hides the window and leaves only the tray icon. Mono raises Resize again when
+        ' the minimized window is shown to be restored; while the icon is in the tray, that one is
+        ' left alone.
+        If Me.WindowState = FormWindowState.Minimized And Not NotifyIcon1.Visible Then
             Me.Hide()
             NotifyIcon1.Visible = True
         End If
