@@ -139,30 +139,30 @@ Public Class Form1
         If MsgBox("Die Dateien werden heruntergeladen :     " & TextBox1.Text & ",     " & TextBox2.Text & ",     " & TextBox3.Text & ",     " & TextBox4.Text & ",     " & TextBox5.Text & "", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' Each browser is navigated with the text of its own field, including fields still
             ' showing the placeholder.
-            Textbox_1()
-            Textbox_2()
-            Textbox_3()
-            Textbox_4()
-            Textbox_5()
+            DownloadField1()
+            DownloadField2()
+            DownloadField3()
+            DownloadField4()
+            DownloadField5()
             ' The five requests run side by side in their own browsers. Timer3 checks their titles
             ' 1500 ms later.
             Timer3.Start()
         End If
     End Sub
 
-    Private Sub Textbox_1()
+    Private Sub DownloadField1()
         WebBrowser1.Navigate("http://www.downloadcounter.de/counter.pl?file=http://files.example/file/" & TextBox1.Text & "&user=demouser")
     End Sub
-    Private Sub Textbox_2()
+    Private Sub DownloadField2()
         WebBrowser2.Navigate("http://www.downloadcounter.de/counter.pl?file=http://files.example/file/" & TextBox2.Text & "&user=demouser")
     End Sub
-    Private Sub Textbox_3()
+    Private Sub DownloadField3()
         WebBrowser3.Navigate("http://www.downloadcounter.de/counter.pl?file=http://files.example/file/" & TextBox3.Text & "&user=demouser")
     End Sub
-    Private Sub Textbox_4()
+    Private Sub DownloadField4()
         WebBrowser4.Navigate("http://www.downloadcounter.de/counter.pl?file=http://files.example/file/" & TextBox4.Text & "&user=demouser")
     End Sub
-    Private Sub Textbox_5()
+    Private Sub DownloadField5()
         WebBrowser5.Navigate("http://www.downloadcounter.de/counter.pl?file=http://files.example/file/" & TextBox5.Text & "&user=demouser")
     End Sub
 
