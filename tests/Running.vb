@@ -31,8 +31,8 @@ Public Class Running
         failure = Nothing
         File.WriteAllText(Path.Combine(Data, "update.txt"), version)
         If online Then
-            hosts = Process.Start(New ProcessStartInfo("mono", String.Join(" ", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "StubServer.exe"), Data, Port)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            hosts.StandardOutput.ReadLine()
+            Hosts = Process.Start(New ProcessStartInfo("mono", String.Join(" ", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "StubServer.exe"), Data, Port)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Hosts.StandardOutput.ReadLine()
         End If
         program = New Threading.Thread(Sub()
                                            Try
@@ -110,7 +110,7 @@ Public Class Running
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not Form.IsDisposed Then Form.Invoke(Sub() Application.Exit())
         program.Join(10000)
-        If hosts IsNot Nothing AndAlso Not hosts.HasExited Then hosts.Kill()
+        If Hosts IsNot Nothing AndAlso Not Hosts.HasExited Then Hosts.Kill()
     End Sub
 
     Private Shared Function Folder(name As String) As String
