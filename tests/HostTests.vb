@@ -1,5 +1,5 @@
-' The jobs that talk to the hosts, on the stand-ins of stubs/: the online check, the single and
-' multi download and the update checks (jobs 1, 2, 3, 5 and 7).
+' The work that talks to the hosts, on the stand-ins of stubs/: the online check, the single and
+' multi download and the update checks.
 Public Class HostTests
 
     <Fact>

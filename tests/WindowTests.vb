@@ -1,6 +1,6 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' The layouts, the auto-update setting window and the tray (jobs 4, 6 and 9).
+' The layouts, the auto-update setting window and the tray.
 Public Class WindowTests
 
     <Fact>
